@@ -29,24 +29,28 @@ Public Class Form1Tests
         Dim t = Now.TimeOfDay
         Dim endSec = Math.Max(0, t.Hours * 3600 + t.Minutes * 60 + t.Seconds + seconds)
         Dim hours = Math.Min(24, endSec \ 3600)
-        Dim minutes = Math.Min(60, (endSec - hours * 3600) \ 60)
+        Dim rest = endSec - hours * 3600
+        Dim minutes = Math.Min(60, rest \ 60)
         form.txtHours.Text = hours.ToString()
         form.txtMinutes.Text = minutes.ToString()
-        form.txtSeconds.Text = (endSec - hours * 3600 - minutes * 60).ToString()
+        form.txtSeconds.Text = (rest - minutes * 60).ToString()
         form.txtOnTopSeconds.Text = onTop
         form.cmdCalculateTime.PerformClick()
         Tick()
     End Sub
 
-    ' Lets the window manager carry out a change of the window's state.
-    Private Sub PumpUntilState(state As FormWindowState)
-        Dim giveUp = Now.AddSeconds(5)
-        Do While form.WindowState <> state AndAlso Now < giveUp
+    ' Runs the message loop, as the program's own does, until done or five seconds have passed, and
+    ' gives the time just before its last pass, so that a tick in that pass can be checked.
+    Private Function PumpUntil(done As Func(Of Boolean)) As Date
+        Dim before = Now
+        Dim giveUp = before.AddSeconds(5)
+        Do Until done() OrElse Now > giveUp
+            before = Now
             Application.DoEvents()
             Threading.Thread.Sleep(10)
         Loop
-        Assert.Equal(state, form.WindowState)
-    End Sub
+        Return before
+    End Function
 
     <Fact>
     Public Sub StartOpensTheBidTimerWindow()
@@ -60,13 +64,7 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub Timer1ShowsTheComputerTime()
-        Dim seen As String
-        Dim giveUp = Now.AddSeconds(5)
-        Do
-            seen = Format(Now, "H:mm:ss")
-            Application.DoEvents()
-            Threading.Thread.Sleep(10)
-        Loop While form.txtCurrentTime.Text = "" AndAlso Now < giveUp
+        Dim seen = Format(PumpUntil(Function() form.txtCurrentTime.Text <> ""), "H:mm:ss")
         Assert.Contains(form.txtCurrentTime.Text, {seen, Format(Now, "H:mm:ss")})
     End Sub
 
@@ -117,11 +115,13 @@ Public Class Form1Tests
     <Fact>
     Public Sub AtOnTopSecondsTheWindowIsRestoredAndTurnsYellow()
         form.WindowState = FormWindowState.Minimized
-        PumpUntilState(FormWindowState.Minimized)
+        PumpUntil(Function() form.WindowState = FormWindowState.Minimized)
+        Assert.Equal(FormWindowState.Minimized, form.WindowState)
         CalculateEndInAndTick(30, "30")
         Assert.Equal("0 : 0 : 30", form.txtRemainTime.Text)
         Assert.Equal(Color.Yellow, form.txtRemainTime.BackColor)
-        PumpUntilState(FormWindowState.Normal)
+        PumpUntil(Function() form.WindowState = FormWindowState.Normal)
+        Assert.Equal(FormWindowState.Normal, form.WindowState)
     End Sub
 End Class
 

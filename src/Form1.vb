@@ -34,11 +34,12 @@ Public Class Form1
         Dim tsEndSeconds As TimeSpan
         Dim decThreshHold As Integer
 
-        'Get current time
-        decCurHour = DateTime.Now.TimeOfDay.Hours
-        decCurMinute = DateTime.Now.TimeOfDay.Minutes
-        decCurSecond = DateTime.Now.TimeOfDay.Seconds
-        txtCurrentTime.Text = Format(Now, "H:mm:ss")
+        'Get current time, read once so that its parts agree
+        Dim dtNow As DateTime = DateTime.Now
+        decCurHour = dtNow.TimeOfDay.Hours
+        decCurMinute = dtNow.TimeOfDay.Minutes
+        decCurSecond = dtNow.TimeOfDay.Seconds
+        txtCurrentTime.Text = Format(dtNow, "H:mm:ss")
 
         ' For 14:05:30 the current total is 14*3600 + 5*60 + 30 = 50730 seconds.
         If boolActivate = True Then
@@ -74,9 +75,9 @@ Public Class Form1
 
             'Popup from the taskbar when the remaining seconds reach the threshold
             decThreshHold = Convert.ToInt16(txtOnTopSeconds.Text)
-            ' True only with under a minute left. Restoring on every tick undoes a minimize within
-            ' a second.
-            If decRemainHour = 0 And decRemainMinute = 0 And decRemainSecond <= decThreshHold Then
+            ' True only with under a minute left and the end not past. Restoring on every tick undoes
+            ' a minimize within a second.
+            If decRemainSec >= 0 And decRemainHour = 0 And decRemainMinute = 0 And decRemainSecond <= decThreshHold Then
                 Me.WindowState = FormWindowState.Normal
                 txtRemainTime.BackColor = Color.Yellow
                 'Make a sound during the first 5 seconds after reaching the threshold
@@ -94,6 +95,7 @@ Public Class Form1
            validateTimeModule.validateSecond(txtSeconds.Text) And _
            validateTimeModule.validateSecond(txtOnTopSeconds.Text) Then
             boolActivate = True
+            txtRemainTime.BackColor = Color.White
         Else
             boolActivate = False
         End If

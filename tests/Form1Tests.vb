@@ -77,8 +77,12 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub AnEndAlreadyPastShowsZero()
+        form.WindowState = FormWindowState.Minimized
+        PumpUntil(Function() form.WindowState = FormWindowState.Minimized)
         CalculateEndInAndTick(-90, "30")
         Assert.Equal("0 : 0 : 0", form.txtRemainTime.Text)
+        PumpUntil(Function() form.WindowState = FormWindowState.Normal)
+        Assert.Equal(FormWindowState.Minimized, form.WindowState)
     End Sub
 
     <Fact>
@@ -122,6 +126,8 @@ Public Class Form1Tests
         Assert.Equal(Color.Yellow, form.txtRemainTime.BackColor)
         PumpUntil(Function() form.WindowState = FormWindowState.Normal)
         Assert.Equal(FormWindowState.Normal, form.WindowState)
+        CalculateEndInAndTick(3661, "30")
+        Assert.Equal(Color.White, form.txtRemainTime.BackColor)
     End Sub
 End Class
 

@@ -1,5 +1,3 @@
-Imports System.Timers.Timer
-
 Public Class Form1
 
     Public Sub New()

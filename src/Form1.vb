@@ -22,64 +22,64 @@ Public Class Form1
     ''' </summary>
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         'Display Current Time
-        Dim decCurHour As Integer, decCurMinute As Integer, decCurSecond As Integer
-        Dim decCurTotalSec As Integer
+        Dim intCurHour As Integer, intCurMinute As Integer, intCurSecond As Integer
+        Dim intCurTotalSec As Integer
 
-        Dim decEndTotalSec As Integer
-        Dim decRemainSec As Integer
+        Dim intEndTotalSec As Integer
+        Dim intRemainSec As Integer
 
-        Dim decRemainHour As Integer, decRemainMinute As Integer, decRemainSecond As Integer
-        Dim tsEndSeconds As TimeSpan
-        Dim decThreshHold As Integer
+        Dim intRemainHour As Integer, intRemainMinute As Integer, intRemainSecond As Integer
+        Dim tsRemainTime As TimeSpan
+        Dim intThreshHold As Integer
 
         'Get current time, read once so that its parts agree
         Dim dtNow As DateTime = DateTime.Now
-        decCurHour = dtNow.TimeOfDay.Hours
-        decCurMinute = dtNow.TimeOfDay.Minutes
-        decCurSecond = dtNow.TimeOfDay.Seconds
+        intCurHour = dtNow.TimeOfDay.Hours
+        intCurMinute = dtNow.TimeOfDay.Minutes
+        intCurSecond = dtNow.TimeOfDay.Seconds
         txtCurrentTime.Text = Format(dtNow, "H:mm:ss")
 
         ' For 14:05:30 the current total is 14*3600 + 5*60 + 30 = 50730 seconds.
         If boolActivate = True Then
             'Conver current time to total seconds
-            decCurTotalSec = decCurHour * 3600 + _
-                            decCurMinute * 60 + _
-                            decCurSecond
+            intCurTotalSec = intCurHour * 3600 + _
+                            intCurMinute * 60 + _
+                            intCurSecond
 
             'Convert assigned time to total seconds
-            decEndTotalSec = Convert.ToInt16(txtHours.Text) * 3600 + _
+            intEndTotalSec = Convert.ToInt16(txtHours.Text) * 3600 + _
                              Convert.ToInt16(txtMinutes.Text) * 60 + _
                              Convert.ToInt16(txtSeconds.Text)
 
             'Get remaining seconds
-            decRemainSec = decEndTotalSec - decCurTotalSec
+            intRemainSec = intEndTotalSec - intCurTotalSec
             ' The end time counts as today, so an end earlier than now gives a negative remainder.
-            tsEndSeconds = TimeSpan.FromSeconds(decRemainSec)
+            tsRemainTime = TimeSpan.FromSeconds(intRemainSec)
 
             'Decomposition of remaining TimeSpan 
-            decRemainHour = tsEndSeconds.Hours
+            intRemainHour = tsRemainTime.Hours
             ' A negative TimeSpan has negative parts (-90 s is -1 min -30 s); clamping shows 0 : 0
             ' : 0 instead.
-            If decRemainHour < 0 Then decRemainHour = 0
-            decRemainMinute = tsEndSeconds.Minutes
-            If decRemainMinute < 0 Then decRemainMinute = 0
-            decRemainSecond = tsEndSeconds.Seconds
-            If decRemainSecond < 0 Then decRemainSecond = 0
+            If intRemainHour < 0 Then intRemainHour = 0
+            intRemainMinute = tsRemainTime.Minutes
+            If intRemainMinute < 0 Then intRemainMinute = 0
+            intRemainSecond = tsRemainTime.Seconds
+            If intRemainSecond < 0 Then intRemainSecond = 0
 
             'Format remaining time
-            txtRemainTime.Text = decRemainHour & " : " & _
-                                 decRemainMinute & " : " & _
-                                 decRemainSecond
+            txtRemainTime.Text = intRemainHour & " : " & _
+                                 intRemainMinute & " : " & _
+                                 intRemainSecond
 
             'Popup from the taskbar when the remaining seconds reach the threshold
-            decThreshHold = Convert.ToInt16(txtOnTopSeconds.Text)
+            intThreshHold = Convert.ToInt16(txtOnTopSeconds.Text)
             ' True only with under a minute left and the end not past. Restoring on every tick undoes
             ' a minimize within a second.
-            If decRemainSec >= 0 And decRemainHour = 0 And decRemainMinute = 0 And decRemainSecond <= decThreshHold Then
+            If intRemainSec >= 0 And intRemainHour = 0 And intRemainMinute = 0 And intRemainSecond <= intThreshHold Then
                 Me.WindowState = FormWindowState.Normal
                 txtRemainTime.BackColor = Color.Yellow
                 'Make a sound during the first 5 seconds after reaching the threshold
-                If decRemainSecond > decThreshHold - 5 Then
+                If intRemainSecond > intThreshHold - 5 Then
                     Beep()
                 End If
             End If
